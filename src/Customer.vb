@@ -9,6 +9,7 @@ Imports Telerik.OpenAccess.SPI.dataobjects
 ''' through a shared accessor pair. Without a state manager it uses the plain backing field. With
 ''' one attached, it routes reads and writes through the manager for loading and change tracking.
 ''' </summary>
+<Serializable()>
 Public Class Customer
     Implements PersistenceCapable
 
@@ -699,11 +700,11 @@ Public Class Customer
     End Sub
 
     <EditorBrowsable(EditorBrowsableState.Never)>
-    Public Overridable Sub OpenAccessEnhancedCopyField(ByVal fieldNumber As Integer)
+    Public Overridable Sub OpenAccessEnhancedCopyField(ByVal fieldNumber As Integer) Implements PersistenceCapable.OpenAccessEnhancedCopyField
     End Sub
 
     <EditorBrowsable(EditorBrowsableState.Never)>
-    Public Overridable Sub OpenAccessEnhancedPreSerialize()
+    Public Overridable Sub OpenAccessEnhancedPreSerialize() Implements PersistenceCapable.OpenAccessEnhancedPreSerialize
         ' A detached instance has nothing to prepare, so this returns without effect.
         If OpenAccessEnhancedStateManager Is Nothing Then Return
         OpenAccessEnhancedStateManager.preSerialize(Me)
@@ -790,7 +791,7 @@ Public Class Customer
     End Sub
 
     <EditorBrowsable(EditorBrowsableState.Never)>
-    Public Overridable Sub OpenAccessEnhancedCopyKeyFieldsFromObjectId(ByVal oid As Object)
+    Public Overridable Sub OpenAccessEnhancedCopyKeyFieldsFromObjectId(ByVal oid As Object) Implements PersistenceCapable.OpenAccessEnhancedCopyKeyFieldsFromObjectId
         ' DirectCast throws InvalidCastException when oid is not a StringIdentity. A Nothing oid
         ' gets past the cast and then fails on getKey with NullReferenceException.
         Dim identity As Telerik.OpenAccess.RT.OID.StringIdentity = DirectCast(oid, Telerik.OpenAccess.RT.OID.StringIdentity)

@@ -506,7 +506,7 @@ Public Class OrderDetail
     End Sub
 
     <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
-    Public Overridable Sub OpenAccessEnhancedCopyField(ByVal index As Integer)
+    Public Overridable Sub OpenAccessEnhancedCopyField(ByVal index As Integer) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedCopyField
 
     End Sub
 
@@ -515,7 +515,7 @@ Public Class OrderDetail
     ''' serialization.
     ''' </summary>
     <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
-    Public Overridable Sub OpenAccessEnhancedPreSerialize()
+    Public Overridable Sub OpenAccessEnhancedPreSerialize() Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedPreSerialize
         If Not(OpenAccessEnhancedStateManager IsNot Nothing) Then
              Return
         Else
@@ -561,7 +561,7 @@ Public Class OrderDetail
     ''' of a new instance.
     ''' </summary>
     <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
-    Public Overridable Sub OpenAccessEnhancedCopyKeyFieldsFromObjectId(ByVal oid As Object)
+    Public Overridable Sub OpenAccessEnhancedCopyKeyFieldsFromObjectId(ByVal oid As Object) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedCopyKeyFieldsFromObjectId
         'Get a properly casted reference to the ObjectID.
         Dim typedoid As OrderDetail.ID = CType(oid, OrderDetail.ID)
         Me._orderID = typedoid._orderID

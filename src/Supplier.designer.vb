@@ -4,6 +4,7 @@ Option Explicit On
 Imports System
 Imports System.Collections.Generic
 
+<Global.System.Serializable()>  _
 Public Class Supplier
     Implements Global.Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable
     
