@@ -66,6 +66,18 @@ Public Class ContextTests
     End Sub
 
     <Fact>
+    Public Sub DefaultContextOpensTheConnectionNamedInTheConfigFile()
+        InsertOrders()
+        IO.File.Copy(file, "default-connection.db", True)
+        Try
+            Assert.Equal(2, New NorthwindOAEntityDiagrams().Customers.Count())
+        Finally
+            SqliteConnection.ClearAllPools()
+            IO.File.Delete("default-connection.db")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ContextOpensWithTheCallersMetadataSource()
         InsertOrders()
         Dim context As New NorthwindOAEntityDiagrams(connectionString, XmlMetadataSource.FromAssemblyResource("EntityDiagrams1.rlinq"))
