@@ -11,6 +11,8 @@ CREATE TABLE Employees (EmployeeID INTEGER PRIMARY KEY, LastName TEXT NOT NULL, 
     Title TEXT, TitleOfCourtesy TEXT, BirthDate TEXT, HireDate TEXT, Address TEXT, City TEXT, Region TEXT,
     PostalCode TEXT, Country TEXT, HomePhone TEXT, Extension TEXT, Photo BLOB, Notes TEXT,
     ReportsTo INTEGER, PhotoPath TEXT);
+CREATE TABLE EmployeeTerritories (EmployeeID INTEGER NOT NULL, TerritoryID TEXT NOT NULL,
+    PRIMARY KEY (EmployeeID, TerritoryID));
 CREATE TABLE Messages (MessageId INTEGER PRIMARY KEY, Text TEXT, Date TEXT NOT NULL, Title TEXT,
     Sender TEXT, Receiver TEXT, RadProductId INTEGER NOT NULL, UserId INTEGER NOT NULL);
 CREATE TABLE "Order Details" (OrderID INTEGER NOT NULL, ProductID INTEGER NOT NULL,
@@ -29,5 +31,8 @@ CREATE TABLE Shippers (ShipperID INTEGER PRIMARY KEY, CompanyName TEXT NOT NULL,
 CREATE TABLE Suppliers (SupplierID INTEGER PRIMARY KEY, CompanyName TEXT NOT NULL, ContactName TEXT,
     ContactTitle TEXT, Address TEXT, City TEXT, Region TEXT, PostalCode TEXT, Country TEXT, Phone TEXT,
     Fax TEXT, HomePage TEXT);
-CREATE TABLE Territories (TerritoryID TEXT PRIMARY KEY, TerritoryDescription TEXT NOT NULL);
+CREATE TABLE Territories (TerritoryID TEXT PRIMARY KEY, TerritoryDescription TEXT NOT NULL,
+    RegionID INTEGER);
 CREATE TABLE Users (UserId INTEGER PRIMARY KEY, Name TEXT, Email TEXT, Image TEXT);
+CREATE TABLE UserRadProducts (UserId INTEGER NOT NULL, RadProductId INTEGER NOT NULL,
+    PRIMARY KEY (UserId, RadProductId));

@@ -144,6 +144,34 @@ Public Class ContextTests
     End Sub
 
     <Fact>
+    Public Sub PlainObjectsAreReadWithTheirReferencesAndLists()
+        InsertOrders()
+        Insert("Categories", "CategoryID, CategoryName", 4, "Dairy")
+        Execute("UPDATE Products SET CategoryID = @p0", 4)
+        Insert("Employees", "EmployeeID, LastName, FirstName", 2, "Fuller", "Andrew")
+        Insert("Employees", "EmployeeID, LastName, FirstName, ReportsTo", 5, "Buchanan", "Steven", 2)
+        Execute("UPDATE Orders SET EmployeeID = @p0 WHERE OrderID = @p1", 5, 10643)
+        Insert("Territories", "TerritoryID, TerritoryDescription", "01581", "Westboro")
+        Insert("EmployeeTerritories", "EmployeeID, TerritoryID", 5, "01581")
+        Dim context As New NorthwindOAEntityDiagrams(connectionString)
+
+        Dim order As Order = context.Orders.Single(Function(o) o.OrderID = 10643)
+        Assert.Equal("Alfreds Futterkiste", order.Customer.CompanyName)
+        Assert.Equal("Federal Shipping", order.Shipper.CompanyName)
+        Assert.Equal("Buchanan", order.Employee.LastName)
+        Assert.Same(order, order.Employee.Orders.Single())
+        Assert.Equal(CShort(12), order.OrderDetails.Single().Quantity)
+        Assert.Null(context.Orders.Single(Function(o) o.OrderID = 10308).Shipper)
+        Assert.Equal("Dairy", context.Products.Single().Category.CategoryName)
+
+        Dim employees As List(Of Employee) = context.Employees.OrderBy(Function(e) e.EmployeeID).ToList()
+        Assert.Same(employees(0), employees(1).ReportsTo)
+        Assert.Same(employees(1), employees(0).Employees.Single())
+        Assert.Null(employees(0).ReportsTo)
+        Assert.Equal("Westboro", employees(1).Territories.Single().TerritoryDescription)
+    End Sub
+
+    <Fact>
     Public Sub EnhancedObjectLoadsFieldsAndRelatedRowsThroughItsManager()
         InsertOrders()
         Dim context As New NorthwindOAEntityDiagrams(connectionString)

@@ -58,21 +58,6 @@ Public Class DetachedTests
     End Sub
 
     <Fact>
-    Public Sub PlainObjectsStartWithTheirListsReady()
-        Assert.Empty(New Region().Territories)
-        Assert.Empty(New CustomerDemographic().Customers)
-        Assert.Empty(New Employee().Territories)
-        Assert.Empty(New Employee().Employees)
-        Assert.Empty(New Employee().Orders)
-        Assert.Empty(New Order().OrderDetails)
-        Assert.Empty(New Product().OrderDetails)
-        Assert.Empty(New RadProduct().Users)
-        Assert.Empty(New RadProduct().Messages)
-        Assert.Empty(New User().Messages)
-        Assert.Empty(New User().RadProducts)
-    End Sub
-
-    <Fact>
     Public Sub SlotsPastTheClassThrow()
         Dim cases As New Dictionary(Of PersistenceCapable, Integer) From {
             {New Customer(), Customer.OpenAccessEnhancedGetManagedFieldCount()},

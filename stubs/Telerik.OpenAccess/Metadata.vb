@@ -40,7 +40,6 @@ Namespace Telerik.OpenAccess.Metadata
         '''     &lt;/class&gt;
         '''   &lt;/mapping&gt;
         ''' The class of a reference or list is the field's type, or the type of the list's items.
-        ''' Only the enhanced classes need their reference and list fields mapped.
         ''' </summary>
         Private Sub New(ByVal document As XDocument)
             For Each element As XElement In document.Root.Elements("class")

@@ -37,16 +37,7 @@ Namespace Telerik.OpenAccess
         End Sub
 
         Private Function Load(ByVal pc As PersistenceCapable, ByVal slot As Integer) As Object
-            Dim field As FieldMapping = mapping.Fields(fields(slot).Name)
-            Dim value As Object
-            Select Case field.Kind
-                Case "reference"
-                    value = context.ReadReference(field, fields(slot).FieldType, row)
-                Case "list"
-                    value = context.ReadList(field, fields(slot).FieldType.GetGenericArguments()(0), mapping, row)
-                Case Else
-                    value = OpenAccessContext.ToFieldType(row(field.Column), fields(slot).FieldType)
-            End Select
+            Dim value As Object = context.ReadField(mapping.Fields(fields(slot).Name), fields(slot).FieldType, mapping, row, New Dictionary(Of String, Object)())
             Replace(pc, slot, value)
             Return value
         End Function
