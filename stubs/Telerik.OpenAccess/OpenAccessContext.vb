@@ -122,18 +122,19 @@ Namespace Telerik.OpenAccess
         ''' </summary>
         Private Function Materialize(ByVal type As Type, ByVal mapping As ClassMapping, ByVal row As Dictionary(Of String, Object), ByVal read As Dictionary(Of String, Object)) As Object
             Dim key As String = String.Join("-", mapping.Keys.Select(Function(k) Convert.ToString(row(k.Column), CultureInfo.InvariantCulture)))
+            Dim identityKey As String = Identity(type, key)
             Dim item As Object = Nothing
-            If read.TryGetValue(Identity(type, key), item) Then Return item
+            If read.TryGetValue(identityKey, item) Then Return item
             If GetType(PersistenceCapable).IsAssignableFrom(type) Then
                 Dim registration As PersistentClassesRegistry.Registration = PersistentClassesRegistry.Get(type)
                 Dim oid As Object = registration.Prototype.OpenAccessEnhancedNewObjectIdInstance(key)
                 Dim manager As New ObjectStateManager(Me, mapping, registration.Fields, row, oid)
                 item = registration.Prototype.OpenAccessEnhancedNewInstance(manager, oid)
-                read(Identity(type, key)) = item
+                read(identityKey) = item
                 Return item
             End If
             item = Activator.CreateInstance(type)
-            read(Identity(type, key)) = item
+            read(identityKey) = item
             For Each pair As KeyValuePair(Of String, FieldMapping) In mapping.Fields
                 Dim field As Reflection.FieldInfo = type.GetField(pair.Key, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 field.SetValue(item, ReadField(pair.Value, field.FieldType, mapping, row, read))
