@@ -675,16 +675,16 @@ Public Class OrderDetail
 
         ''' <summary>
         ''' Integer.GetHashCode returns the value itself, so orderID 10248 and productID 11 give 29
-        ''' * 10248 + 11 = 297203. With Visual Basic's default integer overflow checking, an orderID
-        ''' of more than 74,051,160 in magnitude makes the multiply throw OverflowException.
+        ''' * 10248 + 11 = 297203. The sum is kept in a Long, so a large orderID can't overflow it, and
+        ''' the Long's hash folds it back into an Integer.
         ''' </summary>
         Public Overrides Function GetHashCode() As Integer
 
-            Dim hashCode As Integer = 0
+            Dim hashCode As Long = 0
             hashCode = (29 * hashCode) + Me._orderID.GetHashCode()
             hashCode = (29 * hashCode) + Me._productID.GetHashCode()
 
-            Return hashCode
+            Return hashCode.GetHashCode()
 
         End Function
 

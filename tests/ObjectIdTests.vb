@@ -22,6 +22,7 @@ Public Class ObjectIdTests
         Assert.NotEqual(id, New OrderDetail.ID("10249-11"))
         Assert.NotEqual(id.GetHashCode(), New OrderDetail.ID("11-10248").GetHashCode())
         Assert.False(id.Equals("10248-11"))
+        Assert.Equal(New OrderDetail.ID("100000000-11").GetHashCode(), New OrderDetail.ID("100000000-11").GetHashCode())
     End Sub
 
     <Fact>
