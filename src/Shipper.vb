@@ -116,11 +116,11 @@ Public Function OpenAccessEnhancedIsNew() As Boolean Implements Telerik.OpenAcce
 End Function
 
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Function OpenAccessEnhancedIsDirty(ByVal a As String) As Boolean Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedIsDirty
+Public Function OpenAccessEnhancedIsDirty(ByVal fieldName As String) As Boolean Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedIsDirty
     If (OpenAccessEnhancedStateManager Is Nothing) Then
         Return False
     End If
-    Return OpenAccessEnhancedStateManager.isDirty(Me, a)
+    Return OpenAccessEnhancedStateManager.isDirty(Me, fieldName)
 End Function
 
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
@@ -132,11 +132,11 @@ Public Function OpenAccessEnhancedIsDeleted() As Boolean Implements Telerik.Open
 End Function
 
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Sub OpenAccessEnhancedMakeDirty(ByVal a As String) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedMakeDirty
+Public Sub OpenAccessEnhancedMakeDirty(ByVal fieldName As String) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedMakeDirty
     If (OpenAccessEnhancedStateManager Is Nothing) Then
         Return
     End If
-    OpenAccessEnhancedStateManager.makeDirty(Me, a)
+    OpenAccessEnhancedStateManager.makeDirty(Me, fieldName)
 End Sub
 
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
@@ -170,18 +170,18 @@ End Function
 ''' the cached field is returned as is.
 ''' </summary>
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Shared Function OpenAccessEnhancedGet_companyName(ByVal a As Shipper) As String
+Public Shared Function OpenAccessEnhancedGet_companyName(ByVal instance As Shipper) As String
     Dim stateManager As Telerik.OpenAccess.SPI.dataobjects.StateManager
-    If a.OpenAccessEnhancedFlags > 0 Then
-        stateManager = a.OpenAccessEnhancedStateManager
+    If instance.OpenAccessEnhancedFlags > 0 Then
+        stateManager = instance.OpenAccessEnhancedStateManager
         If Not stateManager Is Nothing Then
             Dim index As Integer = 0 + OpenAccessEnhancedInheritedFieldCount
-            If (Not stateManager.isLoaded(a, index)) Then
-                Return stateManager.getStringField(a, index, a._companyName)
+            If (Not stateManager.isLoaded(instance, index)) Then
+                Return stateManager.getStringField(instance, index, instance._companyName)
             End If
         End If
     End If
-    Return a._companyName
+    Return instance._companyName
 End Function
 
 ''' <summary>
@@ -190,16 +190,16 @@ End Function
 ''' itself is not assigned here.
 ''' </summary>
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Shared Sub OpenAccessEnhancedSet_companyName(ByVal a As Shipper, ByVal b As String)
+Public Shared Sub OpenAccessEnhancedSet_companyName(ByVal instance As Shipper, ByVal value As String)
     Dim stateManager As Telerik.OpenAccess.SPI.dataobjects.StateManager
-    If Not a.OpenAccessEnhancedFlags = 0 Then
-        stateManager = a.OpenAccessEnhancedStateManager
+    If Not instance.OpenAccessEnhancedFlags = 0 Then
+        stateManager = instance.OpenAccessEnhancedStateManager
         If Not stateManager Is Nothing Then
-            stateManager.setStringField(a, 0 + OpenAccessEnhancedInheritedFieldCount, a._companyName, b)
+            stateManager.setStringField(instance, 0 + OpenAccessEnhancedInheritedFieldCount, instance._companyName, value)
             Return
         End If
     End If
-    a._companyName = b
+    instance._companyName = value
 End Sub
 
 ''' <summary>
@@ -207,58 +207,58 @@ End Sub
 ''' slot 1 is loaded.
 ''' </summary>
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Shared Function OpenAccessEnhancedGet_orders(ByVal a As Shipper) As System.Collections.Generic.IList(Of Order)
+Public Shared Function OpenAccessEnhancedGet_orders(ByVal instance As Shipper) As System.Collections.Generic.IList(Of Order)
     Dim stateManager As Telerik.OpenAccess.SPI.dataobjects.StateManager
-    stateManager = a.OpenAccessEnhancedStateManager
+    stateManager = instance.OpenAccessEnhancedStateManager
     If Not stateManager Is Nothing Then
         Dim index As Integer = 1 + OpenAccessEnhancedInheritedFieldCount
-        If (Not stateManager.isLoaded(a, index)) Then
-            Return CType(stateManager.getObjectField(a, index, a._orders), System.Collections.Generic.IList(Of Order))
+        If (Not stateManager.isLoaded(instance, index)) Then
+            Return CType(stateManager.getObjectField(instance, index, instance._orders), System.Collections.Generic.IList(Of Order))
         End If
     End If
-    Return a._orders
+    Return instance._orders
 End Function
 
 ''' <summary>
 ''' Also runs from the constructor, where the manager is still Nothing.
 ''' </summary>
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Shared Sub OpenAccessEnhancedSet_orders(ByVal a As Shipper, ByVal b As System.Collections.Generic.IList(Of Order))
+Public Shared Sub OpenAccessEnhancedSet_orders(ByVal instance As Shipper, ByVal value As System.Collections.Generic.IList(Of Order))
     Dim stateManager As Telerik.OpenAccess.SPI.dataobjects.StateManager
-    stateManager = a.OpenAccessEnhancedStateManager
+    stateManager = instance.OpenAccessEnhancedStateManager
     If Not stateManager Is Nothing Then
-        stateManager.setObjectField(a, 1 + OpenAccessEnhancedInheritedFieldCount, a._orders, b)
+        stateManager.setObjectField(instance, 1 + OpenAccessEnhancedInheritedFieldCount, instance._orders, value)
         Return
     End If
-    a._orders = b
+    instance._orders = value
 End Sub
 
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Shared Function OpenAccessEnhancedGet_phone(ByVal a As Shipper) As String
+Public Shared Function OpenAccessEnhancedGet_phone(ByVal instance As Shipper) As String
     Dim stateManager As Telerik.OpenAccess.SPI.dataobjects.StateManager
-    If a.OpenAccessEnhancedFlags > 0 Then
-        stateManager = a.OpenAccessEnhancedStateManager
+    If instance.OpenAccessEnhancedFlags > 0 Then
+        stateManager = instance.OpenAccessEnhancedStateManager
         If Not stateManager Is Nothing Then
             Dim index As Integer = 2 + OpenAccessEnhancedInheritedFieldCount
-            If (Not stateManager.isLoaded(a, index)) Then
-                Return stateManager.getStringField(a, index, a._phone)
+            If (Not stateManager.isLoaded(instance, index)) Then
+                Return stateManager.getStringField(instance, index, instance._phone)
             End If
         End If
     End If
-    Return a._phone
+    Return instance._phone
 End Function
 
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Shared Sub OpenAccessEnhancedSet_phone(ByVal a As Shipper, ByVal b As String)
+Public Shared Sub OpenAccessEnhancedSet_phone(ByVal instance As Shipper, ByVal value As String)
     Dim stateManager As Telerik.OpenAccess.SPI.dataobjects.StateManager
-    If Not a.OpenAccessEnhancedFlags = 0 Then
-        stateManager = a.OpenAccessEnhancedStateManager
+    If Not instance.OpenAccessEnhancedFlags = 0 Then
+        stateManager = instance.OpenAccessEnhancedStateManager
         If Not stateManager Is Nothing Then
-            stateManager.setStringField(a, 2 + OpenAccessEnhancedInheritedFieldCount, a._phone, b)
+            stateManager.setStringField(instance, 2 + OpenAccessEnhancedInheritedFieldCount, instance._phone, value)
             Return
         End If
     End If
-    a._phone = b
+    instance._phone = value
 End Sub
 
 ''' <summary>
@@ -266,8 +266,8 @@ End Sub
 ''' manager creates the instance.
 ''' </summary>
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Shared Function OpenAccessEnhancedGet_shipperID(ByVal a As Shipper) As Integer
-    Return a._shipperID
+Public Shared Function OpenAccessEnhancedGet_shipperID(ByVal instance As Shipper) As Integer
+    Return instance._shipperID
 End Function
 
 ''' <summary>
@@ -275,14 +275,14 @@ End Function
 ''' value.
 ''' </summary>
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Shared Sub OpenAccessEnhancedSet_shipperID(ByVal a As Shipper, ByVal b As Integer)
+Public Shared Sub OpenAccessEnhancedSet_shipperID(ByVal instance As Shipper, ByVal value As Integer)
     Dim stateManager As Telerik.OpenAccess.SPI.dataobjects.StateManager
-    stateManager = a.OpenAccessEnhancedStateManager
+    stateManager = instance.OpenAccessEnhancedStateManager
     If Not stateManager Is Nothing Then
-        stateManager.setIntField(a, 3 + OpenAccessEnhancedInheritedFieldCount, a._shipperID, b)
+        stateManager.setIntField(instance, 3 + OpenAccessEnhancedInheritedFieldCount, instance._shipperID, value)
         Return
     End If
-    a._shipperID = b
+    instance._shipperID = value
 End Sub
 #End Region
 
@@ -305,16 +305,16 @@ End Sub
 ''' throws MemberAccessException.
 ''' </summary>
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Overridable Sub OpenAccessEnhancedReplaceField(ByVal a As Integer) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedReplaceField
-    Select Case a - OpenAccessEnhancedInheritedFieldCount
+Public Overridable Sub OpenAccessEnhancedReplaceField(ByVal fieldNumber As Integer) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedReplaceField
+    Select Case fieldNumber - OpenAccessEnhancedInheritedFieldCount
         Case 0
-            Me._companyName = OpenAccessEnhancedStateManager.replacingStringField(Me, a)
+            Me._companyName = OpenAccessEnhancedStateManager.replacingStringField(Me, fieldNumber)
         Case 1
-            Me._orders = CType(OpenAccessEnhancedStateManager.replacingObjectField(Me, a), System.Collections.Generic.IList(Of Order))
+            Me._orders = CType(OpenAccessEnhancedStateManager.replacingObjectField(Me, fieldNumber), System.Collections.Generic.IList(Of Order))
         Case 2
-            Me._phone = OpenAccessEnhancedStateManager.replacingStringField(Me, a)
+            Me._phone = OpenAccessEnhancedStateManager.replacingStringField(Me, fieldNumber)
         Case 3
-            Me._shipperID = OpenAccessEnhancedStateManager.replacingIntField(Me, a)
+            Me._shipperID = OpenAccessEnhancedStateManager.replacingIntField(Me, fieldNumber)
         Case Else
             Throw New System.MemberAccessException("Internal error: struct slot access (replaceField_invalidSlotNumber, slot=-1)")
     End Select
@@ -324,23 +324,23 @@ End Sub
 ''' Pushes the current field value to the manager, using the same slot numbering as ReplaceField.
 ''' </summary>
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Overridable Sub OpenAccessEnhancedProvideField(ByVal a As Integer) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedProvideField
-    Select Case a - OpenAccessEnhancedInheritedFieldCount
+Public Overridable Sub OpenAccessEnhancedProvideField(ByVal fieldNumber As Integer) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedProvideField
+    Select Case fieldNumber - OpenAccessEnhancedInheritedFieldCount
         Case 0
-            OpenAccessEnhancedStateManager.providedStringField(Me, a, Me._companyName)
+            OpenAccessEnhancedStateManager.providedStringField(Me, fieldNumber, Me._companyName)
         Case 1
-            OpenAccessEnhancedStateManager.providedObjectField(Me, a, Me._orders)
+            OpenAccessEnhancedStateManager.providedObjectField(Me, fieldNumber, Me._orders)
         Case 2
-            OpenAccessEnhancedStateManager.providedStringField(Me, a, Me._phone)
+            OpenAccessEnhancedStateManager.providedStringField(Me, fieldNumber, Me._phone)
         Case 3
-            OpenAccessEnhancedStateManager.providedIntField(Me, a, Me._shipperID)
+            OpenAccessEnhancedStateManager.providedIntField(Me, fieldNumber, Me._shipperID)
         Case Else
             Throw New System.MemberAccessException("Internal error: struct slot access (provideField_invalidSlotNumber, slot=-1)")
     End Select
 End Sub
 
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Overridable Sub OpenAccessEnhancedCopyField(ByVal a As Integer) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedCopyField
+Public Overridable Sub OpenAccessEnhancedCopyField(ByVal fieldNumber As Integer) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedCopyField
 End Sub
 
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
@@ -368,25 +368,25 @@ End Sub
 ''' the exception is thrown.
 ''' </summary>
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Overridable Sub OpenAccessEnhancedReplaceFields(ByVal a As Integer()) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedReplaceFields
+Public Overridable Sub OpenAccessEnhancedReplaceFields(ByVal fieldNumbers As Integer()) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedReplaceFields
     Dim i As Integer = 0
-    While (i < a.Length)
-        OpenAccessEnhancedReplaceField(a(i))
+    While (i < fieldNumbers.Length)
+        OpenAccessEnhancedReplaceField(fieldNumbers(i))
         i = (i + 1)
     End While
 End Sub
 
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Overridable Sub OpenAccessEnhancedProvideFields(ByVal a As Integer()) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedProvideFields
+Public Overridable Sub OpenAccessEnhancedProvideFields(ByVal fieldNumbers As Integer()) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedProvideFields
     Dim i As Integer = 0
-    While (i < a.Length)
-        OpenAccessEnhancedProvideField(a(i))
+    While (i < fieldNumbers.Length)
+        OpenAccessEnhancedProvideField(fieldNumbers(i))
         i = (i + 1)
     End While
 End Sub
 
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Overridable Sub OpenAccessEnhancedCopyFields(ByVal a As Object, ByVal b As Integer()) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedCopyFields
+Public Overridable Sub OpenAccessEnhancedCopyFields(ByVal source As Object, ByVal fieldNumbers As Integer()) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedCopyFields
 End Sub
 
 ''' <summary>
@@ -401,10 +401,10 @@ Shared Sub New()
     infos(1) = GetType(Shipper).GetField("_orders", BindingFlags.NonPublic Or BindingFlags.Instance)
     infos(2) = GetType(Shipper).GetField("_phone", BindingFlags.NonPublic Or BindingFlags.Instance)
     infos(3) = GetType(Shipper).GetField("_shipperID", BindingFlags.NonPublic Or BindingFlags.Instance)
-    Dim loader As Type = Nothing
+    Dim parentType As Type = Nothing
     ' Constructing the prototype runs the instance constructor, so it also gets an empty orders
     ' list.
-    Telerik.OpenAccess.RT.PersistentClassesRegistry.RegisterType(GetType(Shipper), infos, loader, CType(New Shipper(), Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable))
+    Telerik.OpenAccess.RT.PersistentClassesRegistry.RegisterType(GetType(Shipper), infos, parentType, New Shipper())
 End Sub
 
 #End Region
@@ -423,27 +423,27 @@ End Function
 ''' InvalidCastException instead.
 ''' </summary>
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Overridable Sub OpenAccessEnhancedCopyKeyFieldsToObjectId(ByVal a As Object) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedCopyKeyFieldsToObjectId
-    Dim identity As IntIdentity = CType(a, IntIdentity)
+Public Overridable Sub OpenAccessEnhancedCopyKeyFieldsToObjectId(ByVal oid As Object) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedCopyKeyFieldsToObjectId
+    Dim identity As IntIdentity = CType(oid, IntIdentity)
     Throw New System.MemberAccessException("Called CopyKeyFieldsToOjectId with Single Field Id.")
 End Sub
 
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Overridable Sub OpenAccessEnhancedCopyKeyFieldsToObjectId(ByVal a As Telerik.OpenAccess.SPI.dataobjects.ObjectIdFieldSupplier, ByVal b As Object) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedCopyKeyFieldsToObjectId
+Public Overridable Sub OpenAccessEnhancedCopyKeyFieldsToObjectId(ByVal fieldSupplier As Telerik.OpenAccess.SPI.dataobjects.ObjectIdFieldSupplier, ByVal oid As Object) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedCopyKeyFieldsToObjectId
 End Sub
 
 ''' <summary>
-''' a must be an IntIdentity. Its key is written straight into the field, without going through the
+''' oid must be an IntIdentity. Its key is written straight into the field, without going through the
 ''' manager.
 ''' </summary>
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Overridable Sub OpenAccessEnhancedCopyKeyFieldsFromObjectId(ByVal a As Object) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedCopyKeyFieldsFromObjectId
-    Dim identity As IntIdentity = CType(a, IntIdentity)
+Public Overridable Sub OpenAccessEnhancedCopyKeyFieldsFromObjectId(ByVal oid As Object) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedCopyKeyFieldsFromObjectId
+    Dim identity As IntIdentity = CType(oid, IntIdentity)
     Me._shipperID = identity.getKey()
 End Sub
 
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Overridable Sub OpenAccessEnhancedCopyKeyFieldsFromObjectId(ByVal a As Telerik.OpenAccess.SPI.dataobjects.ObjectIdFieldConsumer, ByVal b As Object) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedCopyKeyFieldsFromObjectId
+Public Overridable Sub OpenAccessEnhancedCopyKeyFieldsFromObjectId(ByVal fieldConsumer As Telerik.OpenAccess.SPI.dataobjects.ObjectIdFieldConsumer, ByVal oid As Object) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedCopyKeyFieldsFromObjectId
 End Sub
 
 ''' <summary>
@@ -455,8 +455,8 @@ Public Overridable Function OpenAccessEnhancedNewObjectIdInstance() As Object Im
 End Function
 
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Overridable Function OpenAccessEnhancedNewObjectIdInstance(ByVal a As String) As Object Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedNewObjectIdInstance
-    Return New IntIdentity(GetType(Shipper), a)
+Public Overridable Function OpenAccessEnhancedNewObjectIdInstance(ByVal key As String) As Object Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedNewObjectIdInstance
+    Return New IntIdentity(GetType(Shipper), key)
 End Function
 
 ''' <summary>
@@ -464,18 +464,18 @@ End Function
 ''' is copied last, directly into _shipperID.
 ''' </summary>
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Overridable Function OpenAccessEnhancedNewInstance(ByVal a As Telerik.OpenAccess.SPI.dataobjects.StateManager, ByVal b As Object) As Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedNewInstance
+Public Overridable Function OpenAccessEnhancedNewInstance(ByVal manager As Telerik.OpenAccess.SPI.dataobjects.StateManager, ByVal oid As Object) As Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedNewInstance
     Dim result As Shipper = New Shipper
-    result.OpenAccessEnhancedReplaceStateManager(a)
+    result.OpenAccessEnhancedReplaceStateManager(manager)
     result.OpenAccessEnhancedReplaceFlags()
-    result.OpenAccessEnhancedCopyKeyFieldsFromObjectId(b)
+    result.OpenAccessEnhancedCopyKeyFieldsFromObjectId(oid)
     Return result
 End Function
 
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
-Public Overridable Function OpenAccessEnhancedNewInstance(ByVal a As Telerik.OpenAccess.SPI.dataobjects.StateManager) As Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedNewInstance
+Public Overridable Function OpenAccessEnhancedNewInstance(ByVal manager As Telerik.OpenAccess.SPI.dataobjects.StateManager) As Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedNewInstance
     Dim result As Shipper = New Shipper
-    result.OpenAccessEnhancedReplaceStateManager(a)
+    result.OpenAccessEnhancedReplaceStateManager(manager)
     result.OpenAccessEnhancedReplaceFlags()
     Return result
 End Function
