@@ -130,7 +130,7 @@ Public Class OrderDetail
     <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
     Public Function OpenAccessEnhancedIsPersistent() As Boolean Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedIsPersistent
         If(OpenAccessEnhancedStateManager IsNot Nothing) Then
-            Return OpenAccessEnhancedStateManager.isPersistent(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable))
+            Return OpenAccessEnhancedStateManager.isPersistent(Me)
         Else
             Return False
         End If
@@ -140,7 +140,7 @@ Public Class OrderDetail
     <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
     Public Function OpenAccessEnhancedIsTransactional() As Boolean Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedIsTransactional
         If(OpenAccessEnhancedStateManager IsNot Nothing) Then
-            Return OpenAccessEnhancedStateManager.isTransactional(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable))
+            Return OpenAccessEnhancedStateManager.isTransactional(Me)
         Else
             Return False
         End If
@@ -150,7 +150,7 @@ Public Class OrderDetail
     <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
     Public Function OpenAccessEnhancedIsNew() As Boolean Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedIsNew
         If(OpenAccessEnhancedStateManager IsNot Nothing) Then
-            Return OpenAccessEnhancedStateManager.isNew(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable))
+            Return OpenAccessEnhancedStateManager.isNew(Me)
         Else
             Return False
         End If
@@ -160,7 +160,7 @@ Public Class OrderDetail
     <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
     Public Function OpenAccessEnhancedIsDirty(ByVal fieldname As string) As Boolean Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedIsDirty
         If(OpenAccessEnhancedStateManager IsNot Nothing) Then
-            Return OpenAccessEnhancedStateManager.isDirty(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), fieldname)
+            Return OpenAccessEnhancedStateManager.isDirty(Me, fieldname)
         Else
             Return False
         End If
@@ -170,7 +170,7 @@ Public Class OrderDetail
     <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
     Public Function OpenAccessEnhancedIsDeleted() As Boolean Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedIsDeleted
         If(OpenAccessEnhancedStateManager IsNot Nothing) Then
-            Return OpenAccessEnhancedStateManager.isDeleted(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable))
+            Return OpenAccessEnhancedStateManager.isDeleted(Me)
         Else
             Return False
         End If
@@ -183,7 +183,7 @@ Public Class OrderDetail
     <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
     Public Sub OpenAccessEnhancedMakeDirty(ByVal fieldname As string) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedMakeDirty
         If(OpenAccessEnhancedStateManager IsNot Nothing) Then
-            OpenAccessEnhancedStateManager.makeDirty(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), fieldname)
+            OpenAccessEnhancedStateManager.makeDirty(Me, fieldname)
         End If
 
     End Sub
@@ -194,7 +194,7 @@ Public Class OrderDetail
     <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
     Public Function OpenAccessEnhancedGetPersistenceManager() As Telerik.OpenAccess.SPI.IPersistenceManager Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedGetPersistenceManager
         If(OpenAccessEnhancedStateManager IsNot Nothing) Then
-            Return OpenAccessEnhancedStateManager.GetPersistenceManager(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable))
+            Return OpenAccessEnhancedStateManager.GetPersistenceManager(Me)
         Else
             Return Nothing
         End If
@@ -208,7 +208,7 @@ Public Class OrderDetail
     <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
     Public Function OpenAccessEnhancedGetObjectId() As Object Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedGetObjectId
         If(OpenAccessEnhancedStateManager IsNot Nothing) Then
-            Return OpenAccessEnhancedStateManager.getObjectId(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable))
+            Return OpenAccessEnhancedStateManager.getObjectId(Me)
         Else
             Return Nothing
         End If
@@ -218,7 +218,7 @@ Public Class OrderDetail
     <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
     Public Function OpenAccessEnhancedGetTransactionalObjectId() As Object Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedGetTransactionalObjectId
         If(OpenAccessEnhancedStateManager IsNot Nothing) Then
-            Return OpenAccessEnhancedStateManager.getTransactionalObjectId(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable))
+            Return OpenAccessEnhancedStateManager.getTransactionalObjectId(Me)
         Else
             Return Nothing
         End If
@@ -234,8 +234,8 @@ Public Class OrderDetail
     Public Shared Function OpenAccessEnhancedGet_discount(Owner As OrderDetail) As Single
         If(Owner.OpenAccessEnhancedFlags > 0) Then
             Dim _SM As Telerik.OpenAccess.SPI.dataobjects.StateManager = Owner.OpenAccessEnhancedStateManager
-            If(_SM IsNot Nothing AndAlso Not _SM.isLoaded(CType(Owner, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), OpenAccessEnhancedInheritedFieldCount + 0)) Then
-                Return _SM.getFloatField(CType(Owner, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), OpenAccessEnhancedInheritedFieldCount + 0, Owner._discount)
+            If(_SM IsNot Nothing AndAlso Not _SM.isLoaded(Owner, OpenAccessEnhancedInheritedFieldCount + 0)) Then
+                Return _SM.getFloatField(Owner, OpenAccessEnhancedInheritedFieldCount + 0, Owner._discount)
             End If
         End If
         Return Owner._discount
@@ -250,7 +250,7 @@ Public Class OrderDetail
         If(Owner.OpenAccessEnhancedFlags <> 0) Then
             Dim _SM As Telerik.OpenAccess.SPI.dataobjects.StateManager = Owner.OpenAccessEnhancedStateManager
             If(_SM IsNot Nothing) Then
-                _SM.setFloatField(CType(Owner, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), OpenAccessEnhancedInheritedFieldCount + 0, Owner._discount, Value)
+                _SM.setFloatField(Owner, OpenAccessEnhancedInheritedFieldCount + 0, Owner._discount, Value)
                 Return
             End If
         End If
@@ -265,8 +265,8 @@ Public Class OrderDetail
     <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
     Public Shared Function OpenAccessEnhancedGet_order(Owner As OrderDetail) As Order
         Dim _SM As Telerik.OpenAccess.SPI.dataobjects.StateManager = Owner.OpenAccessEnhancedStateManager
-        If(_SM IsNot Nothing AndAlso Not _SM.isLoaded(CType(Owner, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), OpenAccessEnhancedInheritedFieldCount + 1)) Then
-            Return CType(_SM.getObjectField(CType(Owner, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), OpenAccessEnhancedInheritedFieldCount + 1, CObj(Owner._order)), Order)
+        If(_SM IsNot Nothing AndAlso Not _SM.isLoaded(Owner, OpenAccessEnhancedInheritedFieldCount + 1)) Then
+            Return CType(_SM.getObjectField(Owner, OpenAccessEnhancedInheritedFieldCount + 1, Owner._order), Order)
         End If
         Return Owner._order
 
@@ -276,7 +276,7 @@ Public Class OrderDetail
     Public Shared Sub OpenAccessEnhancedSet_order(Owner As OrderDetail, Value As Order)
         Dim _SM As Telerik.OpenAccess.SPI.dataobjects.StateManager = Owner.OpenAccessEnhancedStateManager
         If(_SM IsNot Nothing) Then
-            _SM.setObjectField(CType(Owner, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), OpenAccessEnhancedInheritedFieldCount + 1, CObj(Owner._order), CObj(Value))
+            _SM.setObjectField(Owner, OpenAccessEnhancedInheritedFieldCount + 1, Owner._order, Value)
             Return
         End If
         Owner._order = Value
@@ -299,7 +299,7 @@ Public Class OrderDetail
     Public Shared Sub OpenAccessEnhancedSet_orderID(Owner As OrderDetail, Value As Integer)
         Dim _SM As Telerik.OpenAccess.SPI.dataobjects.StateManager = Owner.OpenAccessEnhancedStateManager
         If(_SM IsNot Nothing) Then
-            _SM.setIntField(CType(Owner, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), OpenAccessEnhancedInheritedFieldCount + 2, Owner._orderID, Value)
+            _SM.setIntField(Owner, OpenAccessEnhancedInheritedFieldCount + 2, Owner._orderID, Value)
             Return
         End If
         Owner._orderID = Value
@@ -312,8 +312,8 @@ Public Class OrderDetail
     <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
     Public Shared Function OpenAccessEnhancedGet_product(Owner As OrderDetail) As Product
         Dim _SM As Telerik.OpenAccess.SPI.dataobjects.StateManager = Owner.OpenAccessEnhancedStateManager
-        If(_SM IsNot Nothing AndAlso Not _SM.isLoaded(CType(Owner, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), OpenAccessEnhancedInheritedFieldCount + 3)) Then
-            Return CType(_SM.getObjectField(CType(Owner, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), OpenAccessEnhancedInheritedFieldCount + 3, CObj(Owner._product)), Product)
+        If(_SM IsNot Nothing AndAlso Not _SM.isLoaded(Owner, OpenAccessEnhancedInheritedFieldCount + 3)) Then
+            Return CType(_SM.getObjectField(Owner, OpenAccessEnhancedInheritedFieldCount + 3, Owner._product), Product)
         End If
         Return Owner._product
 
@@ -323,7 +323,7 @@ Public Class OrderDetail
     Public Shared Sub OpenAccessEnhancedSet_product(Owner As OrderDetail, Value As Product)
         Dim _SM As Telerik.OpenAccess.SPI.dataobjects.StateManager = Owner.OpenAccessEnhancedStateManager
         If(_SM IsNot Nothing) Then
-            _SM.setObjectField(CType(Owner, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), OpenAccessEnhancedInheritedFieldCount + 3, CObj(Owner._product), CObj(Value))
+            _SM.setObjectField(Owner, OpenAccessEnhancedInheritedFieldCount + 3, Owner._product, Value)
             Return
         End If
         Owner._product = Value
@@ -343,7 +343,7 @@ Public Class OrderDetail
     Public Shared Sub OpenAccessEnhancedSet_productID(Owner As OrderDetail, Value As Integer)
         Dim _SM As Telerik.OpenAccess.SPI.dataobjects.StateManager = Owner.OpenAccessEnhancedStateManager
         If(_SM IsNot Nothing) Then
-            _SM.setIntField(CType(Owner, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), OpenAccessEnhancedInheritedFieldCount + 4, Owner._productID, Value)
+            _SM.setIntField(Owner, OpenAccessEnhancedInheritedFieldCount + 4, Owner._productID, Value)
             Return
         End If
         Owner._productID = Value
@@ -357,8 +357,8 @@ Public Class OrderDetail
     Public Shared Function OpenAccessEnhancedGet_quantity(Owner As OrderDetail) As Int16
         If(Owner.OpenAccessEnhancedFlags > 0) Then
             Dim _SM As Telerik.OpenAccess.SPI.dataobjects.StateManager = Owner.OpenAccessEnhancedStateManager
-            If(_SM IsNot Nothing AndAlso Not _SM.isLoaded(CType(Owner, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), OpenAccessEnhancedInheritedFieldCount + 5)) Then
-                Return _SM.getShortField(CType(Owner, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), OpenAccessEnhancedInheritedFieldCount + 5, Owner._quantity)
+            If(_SM IsNot Nothing AndAlso Not _SM.isLoaded(Owner, OpenAccessEnhancedInheritedFieldCount + 5)) Then
+                Return _SM.getShortField(Owner, OpenAccessEnhancedInheritedFieldCount + 5, Owner._quantity)
             End If
         End If
         Return Owner._quantity
@@ -370,7 +370,7 @@ Public Class OrderDetail
         If(Owner.OpenAccessEnhancedFlags <> 0) Then
             Dim _SM As Telerik.OpenAccess.SPI.dataobjects.StateManager = Owner.OpenAccessEnhancedStateManager
             If(_SM IsNot Nothing) Then
-                _SM.setShortField(CType(Owner, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), OpenAccessEnhancedInheritedFieldCount + 5, Owner._quantity, Value)
+                _SM.setShortField(Owner, OpenAccessEnhancedInheritedFieldCount + 5, Owner._quantity, Value)
                 Return
             End If
         End If
@@ -385,8 +385,8 @@ Public Class OrderDetail
     Public Shared Function OpenAccessEnhancedGet_unitPrice(Owner As OrderDetail) As Decimal
         If(Owner.OpenAccessEnhancedFlags > 0) Then
             Dim _SM As Telerik.OpenAccess.SPI.dataobjects.StateManager = Owner.OpenAccessEnhancedStateManager
-            If(_SM IsNot Nothing AndAlso Not _SM.isLoaded(CType(Owner, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), OpenAccessEnhancedInheritedFieldCount + 6)) Then
-                Return _SM.getDecimalField(CType(Owner, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), OpenAccessEnhancedInheritedFieldCount + 6, Owner._unitPrice)
+            If(_SM IsNot Nothing AndAlso Not _SM.isLoaded(Owner, OpenAccessEnhancedInheritedFieldCount + 6)) Then
+                Return _SM.getDecimalField(Owner, OpenAccessEnhancedInheritedFieldCount + 6, Owner._unitPrice)
             End If
         End If
         Return Owner._unitPrice
@@ -398,7 +398,7 @@ Public Class OrderDetail
         If(Owner.OpenAccessEnhancedFlags <> 0) Then
             Dim _SM As Telerik.OpenAccess.SPI.dataobjects.StateManager = Owner.OpenAccessEnhancedStateManager
             If(_SM IsNot Nothing) Then
-                _SM.setDecimalField(CType(Owner, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), OpenAccessEnhancedInheritedFieldCount + 6, Owner._unitPrice, Value)
+                _SM.setDecimalField(Owner, OpenAccessEnhancedInheritedFieldCount + 6, Owner._unitPrice, Value)
                 Return
             End If
         End If
@@ -415,7 +415,7 @@ Public Class OrderDetail
         If Not(OpenAccessEnhancedStateManager IsNot Nothing) Then
              OpenAccessEnhancedStateManager = sm
         Else
-             OpenAccessEnhancedStateManager = OpenAccessEnhancedStateManager.replacingStateManager(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), sm)
+             OpenAccessEnhancedStateManager = OpenAccessEnhancedStateManager.replacingStateManager(Me, sm)
         End If
 
     End Sub
@@ -429,19 +429,19 @@ Public Class OrderDetail
     Public Overridable Sub OpenAccessEnhancedProvideField(ByVal index As Integer) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedProvideField
         Select Case index - OpenAccessEnhancedInheritedFieldCount
             Case 0
-                Me.OpenAccessEnhancedStateManager.providedFloatField(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), index, Me._discount)
+                Me.OpenAccessEnhancedStateManager.providedFloatField(Me, index, Me._discount)
             Case 1
-                Me.OpenAccessEnhancedStateManager.providedObjectField(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), index, CObj(Me._order))
+                Me.OpenAccessEnhancedStateManager.providedObjectField(Me, index, Me._order)
             Case 2
-                Me.OpenAccessEnhancedStateManager.providedIntField(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), index, Me._orderID)
+                Me.OpenAccessEnhancedStateManager.providedIntField(Me, index, Me._orderID)
             Case 3
-                Me.OpenAccessEnhancedStateManager.providedObjectField(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), index, CObj(Me._product))
+                Me.OpenAccessEnhancedStateManager.providedObjectField(Me, index, Me._product)
             Case 4
-                Me.OpenAccessEnhancedStateManager.providedIntField(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), index, Me._productID)
+                Me.OpenAccessEnhancedStateManager.providedIntField(Me, index, Me._productID)
             Case 5
-                Me.OpenAccessEnhancedStateManager.providedShortField(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), index, Me._quantity)
+                Me.OpenAccessEnhancedStateManager.providedShortField(Me, index, Me._quantity)
             Case 6
-                Me.OpenAccessEnhancedStateManager.providedDecimalField(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), index, Me._unitPrice)
+                Me.OpenAccessEnhancedStateManager.providedDecimalField(Me, index, Me._unitPrice)
             Case Else
                 ' Thrown for any index outside the 0 to 6 range.
                 Throw New System.MemberAccessException("Internal error: struct slot access (provideField_invalidSlotNumber, slot=-1)")
@@ -458,19 +458,19 @@ Public Class OrderDetail
     Public Overridable Sub OpenAccessEnhancedReplaceField(ByVal index As Integer) Implements Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable.OpenAccessEnhancedReplaceField
         Select Case index - OpenAccessEnhancedInheritedFieldCount
             Case 0
-                Me._discount = Me.OpenAccessEnhancedStateManager.replacingFloatField(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), index)
+                Me._discount = Me.OpenAccessEnhancedStateManager.replacingFloatField(Me, index)
             Case 1
-                Me._order = CType(Me.OpenAccessEnhancedStateManager.replacingObjectField(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), index), Order)
+                Me._order = CType(Me.OpenAccessEnhancedStateManager.replacingObjectField(Me, index), Order)
             Case 2
-                Me._orderID = Me.OpenAccessEnhancedStateManager.replacingIntField(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), index)
+                Me._orderID = Me.OpenAccessEnhancedStateManager.replacingIntField(Me, index)
             Case 3
-                Me._product = CType(Me.OpenAccessEnhancedStateManager.replacingObjectField(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), index), Product)
+                Me._product = CType(Me.OpenAccessEnhancedStateManager.replacingObjectField(Me, index), Product)
             Case 4
-                Me._productID = Me.OpenAccessEnhancedStateManager.replacingIntField(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), index)
+                Me._productID = Me.OpenAccessEnhancedStateManager.replacingIntField(Me, index)
             Case 5
-                Me._quantity = Me.OpenAccessEnhancedStateManager.replacingShortField(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), index)
+                Me._quantity = Me.OpenAccessEnhancedStateManager.replacingShortField(Me, index)
             Case 6
-                Me._unitPrice = Me.OpenAccessEnhancedStateManager.replacingDecimalField(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable), index)
+                Me._unitPrice = Me.OpenAccessEnhancedStateManager.replacingDecimalField(Me, index)
             Case Else
                 Throw New System.MemberAccessException("Internal error: struct slot access (replaceField_invalidSlotNumber, slot=-1)")
         End Select
@@ -519,7 +519,7 @@ Public Class OrderDetail
         If Not(OpenAccessEnhancedStateManager IsNot Nothing) Then
              Return
         Else
-             OpenAccessEnhancedStateManager.preSerialize(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable))
+             OpenAccessEnhancedStateManager.preSerialize(Me)
         End If
 
     End Sub
@@ -533,7 +533,7 @@ Public Class OrderDetail
         If Not(OpenAccessEnhancedStateManager IsNot Nothing) Then
              Return
         Else
-             OpenAccessEnhancedFlags = CShort(OpenAccessEnhancedStateManager.replacingFlags(CType(Me, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable)))
+             OpenAccessEnhancedFlags = OpenAccessEnhancedStateManager.replacingFlags(Me)
         End If
 
     End Sub
@@ -642,7 +642,6 @@ Public Class OrderDetail
             Me._orderID = Int32.Parse(s.Substring([next], [end] - [next]))
 
             [next] = [end] + 1
-            [end] = s.IndexOf("-"c, [next])
             Me._productID = Int32.Parse(s.Substring([next]))
 
         End Sub
@@ -721,10 +720,10 @@ Public Class OrderDetail
         fields(4) = GetType(ClassLibrary2.OrderDetail).GetField("_productID", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
         fields(5) = GetType(ClassLibrary2.OrderDetail).GetField("_quantity", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
         fields(6) = GetType(ClassLibrary2.OrderDetail).GetField("_unitPrice", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
-        Dim registration As System.Type = Nothing
+        Dim parentType As System.Type = Nothing
         ' A prototype instance is passed along with the field list. Creating it here runs the
         ' ordinary constructor, and no state manager is attached.
-        Telerik.OpenAccess.RT.PersistentClassesRegistry.RegisterType(GetType(ClassLibrary2.OrderDetail), fields, registration, CType(New OrderDetail, Telerik.OpenAccess.SPI.dataobjects.PersistenceCapable))
+        Telerik.OpenAccess.RT.PersistentClassesRegistry.RegisterType(GetType(ClassLibrary2.OrderDetail), fields, parentType, New OrderDetail)
 
     End Sub
 
