@@ -694,8 +694,8 @@ Public Class Supplier
         persistentFields(10) = GetType(Supplier).GetField("_products", Global.System.Reflection.BindingFlags.NonPublic Or Global.System.Reflection.BindingFlags.Instance)
         persistentFields(11) = GetType(Supplier).GetField("_region", Global.System.Reflection.BindingFlags.NonPublic Or Global.System.Reflection.BindingFlags.Instance)
         persistentFields(12) = GetType(Supplier).GetField("_supplierID", Global.System.Reflection.BindingFlags.NonPublic Or Global.System.Reflection.BindingFlags.Instance)
-        Dim relatedFields As Global.System.Type = Nothing
-        Global.Telerik.OpenAccess.RT.PersistentClassesRegistry.RegisterType(GetType(Supplier), persistentFields, relatedFields, New Supplier)
+        Dim parentType As Global.System.Type = Nothing
+        Global.Telerik.OpenAccess.RT.PersistentClassesRegistry.RegisterType(GetType(Supplier), persistentFields, parentType, New Supplier)
     End Sub
     
     <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Never)>  _
