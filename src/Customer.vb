@@ -749,8 +749,8 @@ Public Class Customer
     ''' </summary>
     <EditorBrowsable(EditorBrowsableState.Never)>
     Shared Sub New()
-        ' Must equal the length of the array below and the 14 returned by
-        ' OpenAccessEnhancedGetManagedFieldCount.
+        ' Must equal the length of the array below. OpenAccessEnhancedGetManagedFieldCount adds
+        ' the inherited count to it.
         OpenAccessEnhancedSlotCount = 14
         Dim fields As FieldInfo() = New FieldInfo(13) {}
         fields(0) = GetType(Customer).GetField("_address", BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -777,7 +777,7 @@ Public Class Customer
     <EditorBrowsable(EditorBrowsableState.Never)>
     Public Shared Function OpenAccessEnhancedGetManagedFieldCount() As Integer
         ' The slot count of this class plus any inherited fields, here 14 + 0 = 14.
-        Return 14 + OpenAccessEnhancedInheritedFieldCount
+        Return OpenAccessEnhancedSlotCount + OpenAccessEnhancedInheritedFieldCount
     End Function
 
     <EditorBrowsable(EditorBrowsableState.Never)>

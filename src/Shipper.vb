@@ -36,7 +36,7 @@ Protected OpenAccessEnhancedStateManager As Telerik.OpenAccess.SPI.dataobjects.S
 Protected OpenAccessEnhancedFlags As Short
 
 ''' <summary>
-''' Must equal the number of managed fields, which is also 4 in GetManagedFieldCount and infos.
+''' Must equal the number of managed fields, 4, which is also the length of infos.
 ''' </summary>
 Private Shared ReadOnly OpenAccessEnhancedSlotCount As Integer
 
@@ -411,11 +411,11 @@ End Sub
 
 #Region "OpenAccessEnhancedPart_Inheritence2"
 ''' <summary>
-''' 4 own slots plus inherited ones. With no base fields, this is 4.
+''' OpenAccessEnhancedSlotCount own slots plus inherited ones. With no base fields, this is 4.
 ''' </summary>
 <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)>
 Public Shared Function OpenAccessEnhancedGetManagedFieldCount() As Integer
-    Return 4 + OpenAccessEnhancedInheritedFieldCount
+    Return OpenAccessEnhancedSlotCount + OpenAccessEnhancedInheritedFieldCount
 End Function
 
 ''' <summary>

@@ -700,7 +700,7 @@ Public Class Supplier
     
     <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Never)>  _
     Public Shared Function OpenAccessEnhancedGetManagedFieldCount() As Integer
-        Return (13 + Supplier.OpenAccessEnhancedInheritedFieldCount)
+        Return (Supplier.OpenAccessEnhancedSlotCount + Supplier.OpenAccessEnhancedInheritedFieldCount)
     End Function
     
     <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Never)>  _
